@@ -507,7 +507,10 @@ Public Class Form1
         Update_XML(Heads.BackUpStartDate, dtp_Start_Dt.Text)
         Update_XML(Heads.Closeautomatically, chk_auto.Checked)
         Update_XML(Heads.SaveOnLoad, ChkSaveOnLoad.Checked)
-        Update_XML(Heads.Database, GetDatabaseNames)
+        ' Delete_Previous_Files and GEt_BackUp, which follow a Save, read the names from here.
+        DBName = GetDatabaseNames()
+        AryDBName = DBName.Split(",")
+        Update_XML(Heads.Database, DBName)
     End Function
 
     Private Function GetDatabaseNames() As String

@@ -564,13 +564,13 @@ Public Class LorlaLin
     End Sub
 
     ''' <summary>
-    ''' Nothing is backed up unless DbNames is non-empty, even in the all-database modes, and the
-    ''' backup folder exists. Each database is backed up by the stored procedure usp_BackUp_DataBase
+    ''' Nothing is backed up unless the backup folder exists and, in "These Databases" mode,
+    ''' DbNames is non-empty. Each database is backed up by the stored procedure usp_BackUp_DataBase
     ''' with the folder path as a parameter. The first failure stops the remaining databases and is
     ''' logged.
     ''' </summary>
     Public Function GetBackUp()
-        If ObjBackUpParameterSettings.DbNames.Trim <> "" Then
+        If ObjBackUpParameterSettings.DbNames.Trim <> "" Or Not optSltdDatabases.Checked Then
 
             If ObjBackUpParameterSettings.PathBackUpPath.Trim <> "" Then
                 If Directory.Exists(ObjBackUpParameterSettings.PathBackUpPath.Trim) Then
@@ -589,8 +589,8 @@ Public Class LorlaLin
                         'Get back from database
                         If optSltdDatabases.Checked Then
 
-                            ' "These Databases" mode uses the names loaded from the saved
-                            ' settings, not the current check marks in the list.
+                            ' "These Databases" mode uses AryDBName: the saved names, or the
+                            ' check marks when "Test a Backup now!" refreshed it.
                             For i As Integer = 0 To AryDBName.Length - 1
                                 If AryDBName(i).ToString.Trim = "" Then Continue For
                                 sqL_cmd.CommandText = "EXEC usp_BackUp_DataBase @DbName, @BackUpPath"
@@ -887,6 +887,8 @@ Public Class LorlaLin
     End Sub
 
     Private Sub btnGetBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetBackup.Click
+        GetValuesFromControlsToBackUpParameterObject()
+        AryDBName = ObjBackUpParameterSettings.DbNames.Split(",")
         GetBackUp()
     End Sub
 
