@@ -127,24 +127,26 @@ Public Class LorlaLin
         End If
 
 
-        ' The user name and password checks run whichever user-account option is selected.
-        If txtUserName.Text.Trim = "" Then
-            MessageBox.Show("Invalid username.")
-            tsMain.SelectedTab = LAST_PAGE
-            txtUserName.Focus()
-            Return False
-        End If
-        If txtPassword.Text.Trim = "" Then
-            MessageBox.Show("Invalid password.")
-            tsMain.SelectedTab = LAST_PAGE
-            txtPassword.Focus()
-            Return False
-        End If
-        If txtPassword.Text.Trim <> txtConfirmPassword.Text.Trim Then
-            MessageBox.Show("Miss match in passwords.")
-            tsMain.SelectedTab = LAST_PAGE
-            txtPassword.Focus()
-            Return False
+        ' The user name and password are checked only when "Use other user account" is selected.
+        If optOtherUserDetails.Checked Then
+            If txtUserName.Text.Trim = "" Then
+                MessageBox.Show("Invalid username.")
+                tsMain.SelectedTab = LAST_PAGE
+                txtUserName.Focus()
+                Return False
+            End If
+            If txtPassword.Text.Trim = "" Then
+                MessageBox.Show("Invalid password.")
+                tsMain.SelectedTab = LAST_PAGE
+                txtPassword.Focus()
+                Return False
+            End If
+            If txtPassword.Text.Trim <> txtConfirmPassword.Text.Trim Then
+                MessageBox.Show("Miss match in passwords.")
+                tsMain.SelectedTab = LAST_PAGE
+                txtPassword.Focus()
+                Return False
+            End If
         End If
         Return True
     End Function
@@ -164,6 +166,8 @@ Public Class LorlaLin
                 If ObjXMLhandler.UpdateXML(ObjBackUpParameterSettings) Then
                     If CheckData() Then
                         CreateEntryInTheTaskSchedular()
+                        ' The form has closed, so there is no page to move to.
+                        Exit Sub
                     End If
                 End If
 
@@ -221,17 +225,20 @@ Public Class LorlaLin
         'backup period
         b.AppendFormat("/sc {0} ", ObjBackUpParameterSettings.PeriodBackUp)
 
-        ' /mo always takes the day count (1 to 31), whichever schedule type is chosen.
-        b.AppendFormat("/mo {0} ", ObjBackUpParameterSettings.PeriodDayOccurence)
+        ' /mo takes the day count for DAILY, the week count for WEEKLY and the month count for
+        ' MONTHLY.
+        If optDaily.Checked Then b.AppendFormat("/mo {0} ", ObjBackUpParameterSettings.PeriodDayOccurence)
         If Not optDaily.Checked Then
             If optWeekly.Checked Then
+                b.AppendFormat("/mo {0} ", ObjBackUpParameterSettings.PeriodWeekDays)
                 'Days of weeks
                 Dim OccurenceWeek As String = getWeekdays()
                 If OccurenceWeek.Trim <> "" Then
                     b.AppendFormat("/d {0} ", OccurenceWeek)
                 End If
             Else
-                'Months of occurence
+                'Months of occurence, on the day of the month in /d
+                b.AppendFormat("/mo {0} /d {1} ", ObjBackUpParameterSettings.PeriodMonthOccurence, ObjBackUpParameterSettings.PeriodDayOccurence)
             End If
         End If
         'time of backup
@@ -281,7 +288,7 @@ Public Class LorlaLin
         r.Close()
         ' Process.Start does not wait for the batch to finish, so the success message appears
         ' whatever schtasks reports.
-        Process.Start(fileLocation)
+        Process.Start("cmd", "/c """ & fileLocation & """")
 
         MessageBox.Show("Backup is successfully scheduled...!!!")
         Me.Close()
