@@ -128,7 +128,7 @@ Public Class Form1
             Try
                 File.AppendAllText(backUpLogFileName, _
                        ControlChars.NewLine & " Comment : -  " & LogSring & " ['" & _
-                        Format(Now.Date, "dd-MMM-yyyy HH:mm") & "']")
+                        Format(Now, "dd-MMM-yyyy HH:mm") & "']")
             Catch ex As Exception
             End Try
         End If
@@ -153,10 +153,10 @@ Public Class Form1
             StrCmp = ""
             If DirString.Length > 8 Then
                 Try
-                    ' For "...\20XXMMDDSales.bak" this takes the 8 date digits, and the next line
+                    ' For ".../20XXMMDDSales.bak" this takes the 8 date digits, and the next line
                     ' takes "Sales" by dropping the date prefix and the 4-character ".bak".
-                    StrCmp = DirString.Substring(DirString.LastIndexOf("\") + 1, 8)
-                    Dim CmpStr As String = DirString.Substring(DirString.LastIndexOf("\") + 9, DirString.Length - 4 - (DirString.LastIndexOf("\") + 9))
+                    StrCmp = DirString.Substring(DirString.LastIndexOf(Path.DirectorySeparatorChar) + 1, 8)
+                    Dim CmpStr As String = DirString.Substring(DirString.LastIndexOf(Path.DirectorySeparatorChar) + 9, DirString.Length - 4 - (DirString.LastIndexOf(Path.DirectorySeparatorChar) + 9))
 
                     If Array.IndexOf(AryDBName, CmpStr) < 0 Then
                         Continue For

@@ -643,7 +643,7 @@ Public Class LorlaLin
     End Function
     ''' <summary>
     ''' Only *.bak files in the backup folder are considered. The database name is read from the
-    ''' file name: it starts 15 characters after the last backslash (the backslash plus a
+    ''' file name: it starts 15 characters after the last directory separator (the separator plus a
     ''' 14-character prefix) and stops before the 4-character ".bak". For example, a name made of a
     ''' 14-character prefix followed by "Sales.bak" yields "Sales". Files whose extracted name is
     ''' not in AryDBName are kept, and any name too short to cut is skipped.
@@ -658,7 +658,7 @@ Public Class LorlaLin
             If fileName.Length > 8 Then
                 Dim FileDateStartPossition As Integer
                 Try
-                    FileDateStartPossition = fileName.LastIndexOf("\") + 15
+                    FileDateStartPossition = fileName.LastIndexOf(Path.DirectorySeparatorChar) + 15
                     If Array.IndexOf(AryDBName, fileName.Substring(FileDateStartPossition, fileName.Length - 4 - FileDateStartPossition)) < 0 Then Continue For
                 Catch ex As Exception
                     Continue For

@@ -99,19 +99,6 @@ Public Class BackupTests
         Assert.Equal({"Sales"}, StampedDatabases(backups))
     End Sub
 
-    Private Shared Function StartForm1(ByVal ParamArray settings() As String) As Form1
-        Using first As New Form1
-            first.Show()
-        End Using
-        SetForm1Setting("ConString", ConnectionString())
-        For i As Integer = 0 To settings.Length - 1 Step 2
-            SetForm1Setting(settings(i), settings(i + 1))
-        Next
-        Dim form As New Form1
-        form.Show()
-        Return form
-    End Function
-
     <Fact>
     Public Sub Form1SaveBacksUpTheCheckedDatabasesOnceADay()
         Dim backups As String = ResetFiles()

@@ -25,7 +25,7 @@ Public Class StartTests
         Using form As New Form1
             form.Show()
             Assert.True(File.Exists(Path.Combine(Folder, "xmltest.xml")))
-            Assert.Contains("Connection String Not Set", LogText())
+            Assert.Contains("Connection String Not Set . . . ['" & Now.ToString("dd-MMM-yyyy HH:mm"), LogText())
             Assert.False(form.Btn_Save.Enabled)
         End Using
     End Sub

@@ -70,6 +70,23 @@ Public Module TestHelpers
         doc.Save(Path.Combine(Folder, "xmltest.xml"))
     End Sub
 
+    ''' <summary>
+    ''' Opens Form1 once for its base xmltest.xml, sets the stand-in's connection string and the
+    ''' given element/value pairs there, then opens the Form1 that the test uses.
+    ''' </summary>
+    Public Function StartForm1(ByVal ParamArray settings() As String) As Form1
+        Using first As New Form1
+            first.Show()
+        End Using
+        SetForm1Setting("ConString", ConnectionString())
+        For i As Integer = 0 To settings.Length - 1 Step 2
+            SetForm1Setting(settings(i), settings(i + 1))
+        Next
+        Dim form As New Form1
+        form.Show()
+        Return form
+    End Function
+
     Public Function PrivateField(ByVal owner As Object, ByVal name As String) As Object
         Return owner.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
     End Function
