@@ -166,10 +166,11 @@ Public Class LorlaLin
                 If ObjXMLhandler.UpdateXML(ObjBackUpParameterSettings) Then
                     If CheckData() Then
                         CreateEntryInTheTaskSchedular()
-                        ' The form has closed, so there is no page to move to.
-                        Exit Sub
                     End If
                 End If
+                ' Finish moves to no other page: the form has closed, or CheckData has shown the
+                ' page of the field to mend.
+                Exit Sub
 
         End Select
         ' Each page's TabIndex is used as its position. The pages carry TabIndex 0 to 4 in the

@@ -8,16 +8,16 @@ Public Class ScheduleTests
     ''' Starts the wizard on saved settings, lets setup fill the pages, then clicks Finish on the
     ''' last page; returns the message boxes it showed.
     ''' </summary>
-    Private Shared Function Finish(ByVal setup As Action(Of LorlaLin), Optional ByVal stays As Boolean = False) As List(Of String)
+    Private Shared Function Finish(ByVal setup As Action(Of LorlaLin), Optional ByVal stayOn As String = Nothing) As List(Of String)
         Environment.SetEnvironmentVariable("SCHTASKS_DIR", Tasks)
         Dim wizard As New LorlaLin
         wizard.Show()
         setup(wizard)
         wizard.tsMain.SelectedTab = wizard.LAST_PAGE
         Dim texts As List(Of String) = Answering(Sub() wizard.btnNext.PerformClick())
-        Assert.Equal(stays, Not wizard.IsDisposed)
-        If stays Then
-            Assert.Same(wizard.LAST_PAGE, wizard.tsMain.SelectedTab)
+        Assert.Equal(stayOn IsNot Nothing, Not wizard.IsDisposed)
+        If stayOn IsNot Nothing Then
+            Assert.Equal(stayOn, wizard.tsMain.SelectedTab.Name)
             wizard.Dispose()
         End If
         Return texts
@@ -83,7 +83,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub FinishWithOtherAccountAndDifferentPasswordsMakesNoTask()
+    Public Sub FinishWithAnInvalidFieldMakesNoTaskAndShowsItsPage()
         ResetFiles()
         SaveWizardSettings(Sub(settings)
                            End Sub)
@@ -92,8 +92,14 @@ Public Class ScheduleTests
                                                   wizard.txtUserName.Text = "backup"
                                                   wizard.txtPassword.Text = "one"
                                                   wizard.txtConfirmPassword.Text = "two"
-                                              End Sub, stays:=True)
+                                              End Sub, "LAST_PAGE")
         Assert.Equal({"Miss match in passwords."}, texts)
+
+        texts = Finish(Sub(wizard)
+                           wizard.chkRemoveOldBackUp.Checked = True
+                           wizard.txtRemoveBakNoOfDays.Value = 0
+                       End Sub, "SAVEPATH")
+        Assert.Equal({"Invalid delete previous days"}, texts)
         Assert.False(File.Exists(Path.Combine(Folder, "SolteRex.bat")))
     End Sub
 End Class
