@@ -228,8 +228,9 @@ Public Class LorlaLin
 
         ' /mo takes the day count for DAILY, the week count for WEEKLY and the month count for
         ' MONTHLY.
-        If optDaily.Checked Then b.AppendFormat("/mo {0} ", ObjBackUpParameterSettings.PeriodDayOccurence)
-        If Not optDaily.Checked Then
+        If optDaily.Checked Then
+            b.AppendFormat("/mo {0} ", ObjBackUpParameterSettings.PeriodDayOccurence)
+        Else
             If optWeekly.Checked Then
                 b.AppendFormat("/mo {0} ", ObjBackUpParameterSettings.PeriodWeekDays)
                 'Days of weeks
