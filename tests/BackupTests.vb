@@ -13,18 +13,6 @@ Public Class BackupTests
                                            End Function).ToArray()
     End Function
 
-    Private Shared Sub RunScheduled(ByVal change As Action(Of BackUpParameterSettings))
-        SaveWizardSettings(change)
-        IsBackupProcess = True
-        Try
-            Dim wizard As New LorlaLin
-            wizard.Show()
-            Assert.True(wizard.IsDisposed)
-        Finally
-            IsBackupProcess = False
-        End Try
-    End Sub
-
     <Fact>
     Public Sub WizardStartListsTheDatabasesAndChecksTheSavedOnes()
         ResetFiles()

@@ -46,21 +46,14 @@ Public Class DeleteTests
             MakeBackup(backups, "20200101000000Sales.bak", Now.AddDays(-10))
             MakeBackup(backups, "20200102000000Sales.bak", Now.AddDays(-2))
             MakeBackup(backups, "20200101000000Stock.bak", Now.AddDays(-10))
-            SaveWizardSettings(Sub(settings)
-                                   settings.DbSelectionType = "SELECTED"
-                                   settings.DbNames = "Sales"
-                                   settings.PathBackUpPath = backups
-                                   settings.RemovePreviousFiles = removal
-                                   settings.RemovePreviousFilesPeriod = 7
-                                   settings.RemovePreviousFilesPeriodType = "Days"
-                               End Sub)
-            IsBackupProcess = True
-            Try
-                Dim wizard As New LorlaLin
-                wizard.Show()
-            Finally
-                IsBackupProcess = False
-            End Try
+            RunScheduled(Sub(settings)
+                             settings.DbSelectionType = "SELECTED"
+                             settings.DbNames = "Sales"
+                             settings.PathBackUpPath = backups
+                             settings.RemovePreviousFiles = removal
+                             settings.RemovePreviousFilesPeriod = 7
+                             settings.RemovePreviousFilesPeriodType = "Days"
+                         End Sub)
             Assert.Equal(Not removal, File.Exists(Path.Combine(backups, "20200101000000Sales.bak")))
             Assert.True(File.Exists(Path.Combine(backups, "20200102000000Sales.bak")))
             Assert.True(File.Exists(Path.Combine(backups, "20200101000000Stock.bak")))

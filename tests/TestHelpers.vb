@@ -71,6 +71,21 @@ Public Module TestHelpers
     End Sub
 
     ''' <summary>
+    ''' Saves the settings, then starts the wizard as the scheduled task does; it closes itself.
+    ''' </summary>
+    Public Sub RunScheduled(ByVal change As Action(Of BackUpParameterSettings))
+        SaveWizardSettings(change)
+        IsBackupProcess = True
+        Try
+            Dim wizard As New LorlaLin
+            wizard.Show()
+            Assert.True(wizard.IsDisposed)
+        Finally
+            IsBackupProcess = False
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Opens Form1 once for its base xmltest.xml, sets the stand-in's connection string and the
     ''' given element/value pairs there, then opens the Form1 that the test uses.
     ''' </summary>
