@@ -153,7 +153,8 @@ Public Class TdsServer
             Dim header() As Byte = ReadExactly(stream, 8)
             If header Is Nothing Then Return Nothing
             type = header(0)
-            message.Write(ReadExactly(stream, (header(2) * 256 + header(3)) - 8), 0, (header(2) * 256 + header(3)) - 8)
+            Dim payloadLength As Integer = header(2) * 256 + header(3) - 8
+            message.Write(ReadExactly(stream, payloadLength), 0, payloadLength)
             If (header(1) And 1) = 1 Then Return message.ToArray()
         Loop
     End Function
