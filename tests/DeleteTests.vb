@@ -42,7 +42,8 @@ Public Class DeleteTests
     <Fact>
     Public Sub ScheduledRunRemovesOldBackupsOfTheSavedDatabasesOnlyWhenSwitchedOn()
         Dim backups As String = ResetFiles()
-        For Each removal As Boolean In {True, False}
+        For Each removal As Boolean In {False, True}
+            Threading.Thread.Sleep(1000)
             MakeBackup(backups, "20200101000000Sales.bak", Now.AddDays(-10))
             MakeBackup(backups, "20200102000000Sales.bak", Now.AddDays(-2))
             MakeBackup(backups, "20200101000000Stock.bak", Now.AddDays(-10))
@@ -58,5 +59,7 @@ Public Class DeleteTests
             Assert.True(File.Exists(Path.Combine(backups, "20200102000000Sales.bak")))
             Assert.True(File.Exists(Path.Combine(backups, "20200101000000Stock.bak")))
         Next
+        ' Both runs' backups of Sales stay, though Sales.mdf is older than the removal period.
+        Assert.Equal(2, BackupFiles(backups).Count(Function(n) n.EndsWith("Sales.bak") AndAlso Not n.StartsWith("2020")))
     End Sub
 End Class

@@ -11,13 +11,15 @@ Public Module TestHelpers
     Private server As TdsServer
 
     ''' <summary>
-    ''' Starts the SQL Server stand-in once, on a free port, with the databases Sales and Stock.
+    ''' Starts the SQL Server stand-in once, on a free port, with the databases Sales (a file made
+    ''' ten days ago) and Stock.
     ''' </summary>
     Public Function ConnectionString() As String
         If server Is Nothing Then
             If Directory.Exists(DataFolder) Then Directory.Delete(DataFolder, True)
             server = New TdsServer(DataFolder)
             File.WriteAllText(Path.Combine(DataFolder, "Sales.mdf"), "sales data")
+            File.SetLastWriteTime(Path.Combine(DataFolder, "Sales.mdf"), Now.AddDays(-10))
             File.WriteAllText(Path.Combine(DataFolder, "Stock.mdf"), "stock data")
             server.Start(0)
         End If

@@ -3,7 +3,8 @@
 ' pre-login (encryption not supported), login (any login is accepted), SQL batches and RPC calls
 ' of sp_executesql. It runs only the statements the project sends: the sys.databases queries,
 ' DROP PROCEDURE IF EXISTS, EXEC of a string or of a stored procedure, CREATE PROCEDURE, DECLARE,
-' SET, FORMAT(GETDATE(), ...) and BACKUP DATABASE ... TO DISK, which copies the database's file.
+' SET, FORMAT(GETDATE(), ...) and BACKUP DATABASE ... TO DISK, which copies the database's file
+' to a file with the current time.
 ' Anything else answers with an ERROR token, as SQL Server would.
 ' Each <name>.mdf file in the data folder is one database.
 ' Usage: mono SqlServer.exe <port> <data folder>
@@ -531,6 +532,9 @@ Public Class Batch
         If source Is Nothing Then Throw New SqlFault(911, "Database '" & database & "' does not exist. Make sure that the name is entered correctly.")
         Try
             File.Copy(source, target, True)
+            ' A backup is a new file, made now, not a file with the database file's old times.
+            File.SetCreationTime(target, Now)
+            File.SetLastWriteTime(target, Now)
         Catch ex As Exception
             Throw New SqlFault(3201, "Cannot open backup device '" & target & "'. Operating system error: " & ex.Message)
         End Try
