@@ -43,7 +43,8 @@ Public Class DeleteTests
     Public Sub ScheduledRunRemovesOldBackupsOfTheSavedDatabasesOnlyWhenSwitchedOn()
         Dim backups As String = ResetFiles()
         For Each removal As Boolean In {False, True}
-            Threading.Thread.Sleep(1000)
+            ' Backup names are stamped to the second, so the second run starts a second later.
+            If removal Then Threading.Thread.Sleep(1000)
             MakeBackup(backups, "20200101000000Sales.bak", Now.AddDays(-10))
             MakeBackup(backups, "20200102000000Sales.bak", Now.AddDays(-2))
             MakeBackup(backups, "20200101000000Stock.bak", Now.AddDays(-10))

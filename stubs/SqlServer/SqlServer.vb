@@ -533,8 +533,9 @@ Public Class Batch
         Try
             File.Copy(source, target, True)
             ' A backup is a new file, made now, not a file with the database file's old times.
-            File.SetCreationTime(target, Now)
-            File.SetLastWriteTime(target, Now)
+            Dim made As Date = Now
+            File.SetCreationTime(target, made)
+            File.SetLastWriteTime(target, made)
         Catch ex As Exception
             Throw New SqlFault(3201, "Cannot open backup device '" & target & "'. Operating system error: " & ex.Message)
         End Try
