@@ -245,11 +245,14 @@ Public Class LorlaLin
         End If
         'time of backup
         b.AppendFormat("/st {0} ", ObjBackUpParameterSettings.OccurenceTime.ToString("HH:mm:ss"))
-        'start date of backup
-        b.AppendFormat("/sd {0} ", ObjBackUpParameterSettings.PeriodStartDate.ToString("dd'/'MM'/'yyyy"))
+        'start date of backup, with day, month and year in the order of the locale's short date,
+        'as schtasks reads it
+        Dim DateOrder As String = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.ToUpper
+        Dim SchtasksDate As String = IIf(DateOrder.StartsWith("Y"), "yyyy'/'MM'/'dd", IIf(DateOrder.IndexOf("M") < DateOrder.IndexOf("D"), "MM'/'dd'/'yyyy", "dd'/'MM'/'yyyy"))
+        b.AppendFormat("/sd {0} ", ObjBackUpParameterSettings.PeriodStartDate.ToString(SchtasksDate))
         'end date of backup 
         If ObjBackUpParameterSettings.PeriodHasEndDate Then
-            b.AppendFormat("/ed  {0} ", ObjBackUpParameterSettings.PeriodEndDate.ToString("dd'/'MM'/'yyyy"))
+            b.AppendFormat("/ed  {0} ", ObjBackUpParameterSettings.PeriodEndDate.ToString(SchtasksDate))
         End If
 
         If optOccursRecoursivelyInADay.Checked Then
@@ -265,7 +268,10 @@ Public Class LorlaLin
             b.AppendFormat("/ru '{0}' ", ObjBackUpParameterSettings.UserName)
         End If
         If ObjBackUpParameterSettings.UserPassword <> "" And optOtherUserDetails.Checked Then
-            b.AppendFormat("/rp '{0}' ", ObjBackUpParameterSettings.UserPassword)
+            ' The batch file holds only %BackUpUserPassword%, which cmd fills in from the
+            ' environment that it inherits, so the password is not written to disk or the console.
+            Environment.SetEnvironmentVariable("BackUpUserPassword", ObjBackUpParameterSettings.UserPassword)
+            b.Append("/rp '%BackUpUserPassword%' ")
         End If
 
         ' Create text file with the string builder content 
@@ -276,8 +282,8 @@ Public Class LorlaLin
 
         fs = File.Create(fileLocation, 1024)
         ' Quotes in the builder are written as single quotes and all turned into double quotes
-        ' here. This applies to every single quote in the text, including any inside the user name
-        ' or password. GetBytes writes no byte-order mark.
+        ' here. This applies to every single quote in the text, including any inside the user name.
+        ' GetBytes writes no byte-order mark.
         Dim info As Byte() = (New UTF8Encoding(True)).GetBytes(b.ToString.Replace("'", """"))
         fs.Write(info, 0, info.Length)
 

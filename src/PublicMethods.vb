@@ -13,16 +13,17 @@ Public Class PublicMethods
     End Function
 
     ''' <summary>
-    ''' Expects each appSettings child to carry the key as its first attribute and the value as its
-    ''' second. Every match is overwritten and no entry is ever added. True is returned even when
-    ''' nothing matched; any exception returns False before the file is saved.
+    ''' Expects each appSettings add element to carry the key as its first attribute and the value
+    ''' as its second; comments and other nodes are passed over. Every match is overwritten and no
+    ''' entry is ever added. True is returned even when nothing matched; any exception returns False
+    ''' before the file is saved.
     ''' </summary>
     Public Function SetApplicationConfigDetails(ByVal Key As String, ByVal Value As String) As Boolean
         Try
             Dim xDoc As XmlDocument = loadConfigDocument()
-            For Each node As XmlElement In xDoc.DocumentElement
+            For Each node As XmlNode In xDoc.DocumentElement
                 If (node.Name = "appSettings") Then
-                    For Each n As XmlNode In node.ChildNodes
+                    For Each n As XmlNode In node.SelectNodes("add")
                         If n.Attributes(0).Value = Key Then
                             n.Attributes(1).Value = Value
                         End If

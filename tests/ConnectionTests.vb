@@ -27,6 +27,12 @@ Public Class ConnectionTests
     <Fact>
     Public Sub DialogConnectionGoesIntoConfigAndListsTheDatabases()
         ResetFiles()
+        ' Comments in the config file are passed over.
+        Dim config As New XmlDocument
+        config.Load(Path.Combine(Folder, "LorlaLin.exe.config"))
+        config.DocumentElement.PrependChild(config.CreateComment(" settings "))
+        config.SelectSingleNode("/configuration/appSettings").PrependChild(config.CreateComment(" ConStr is set by the wizard "))
+        config.Save(Path.Combine(Folder, "LorlaLin.exe.config"))
         Dim port As Integer = New SqlClient.SqlConnectionStringBuilder(ConnectionString()).DataSource.Split(","c)(1)
         Using wizard As New LorlaLin
             wizard.Show()

@@ -51,8 +51,22 @@ Public Class ScheduleTests
         SaveWizardSettings(Sub(settings)
                            End Sub)
 
-        Assert.Contains("Backup is successfully scheduled...!!!", Finish(Sub(wizard) wizard.txtOccurenceDayCount.Value = 2))
+        ' Under a month-first locale, schtasks reads its dates month first.
+        Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Assert.Contains("Backup is successfully scheduled...!!!", Finish(Sub(wizard)
+                                                                                 wizard.txtOccurenceDayCount.Value = 2
+                                                                                 wizard.dtStartDate.Value = New Date(Now.Year + 1, 1, 20)
+                                                                                 wizard.optEndDate.Checked = True
+                                                                                 wizard.dtEndDate.Value = New Date(Now.Year + 1, 2, 25)
+                                                                             End Sub))
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
         Dim task As Dictionary(Of String, String) = TaskSwitches("2")
+        Assert.Equal("01/20/" & (Now.Year + 1), task("/sd"))
+        Assert.Equal("02/25/" & (Now.Year + 1), task("/ed"))
         Assert.Equal(Application.ExecutablePath & " 1", task("/tr"))
         Assert.Equal("DAILY", task("/sc"))
         Assert.False(task.ContainsKey("/d") Or task.ContainsKey("/ru"))
@@ -74,9 +88,16 @@ Public Class ScheduleTests
                    wizard.optMonthly.Checked = True
                    wizard.txtOccurenceWeekCount.Value = 4
                    wizard.txtOccurenceDayCount.Value = 15
+                   wizard.optOtherUserDetails.Checked = True
+                   wizard.txtUserName.Text = "backup"
+                   wizard.txtPassword.Text = "s3cret"
+                   wizard.txtConfirmPassword.Text = "s3cret"
                End Sub)
         task = TaskSwitches("4")
         Assert.Equal("MONTHLY", task("/sc"))
+        ' The password reaches schtasks but not the batch file.
+        Assert.Equal({"backup", "s3cret"}, {task("/ru"), task("/rp")})
+        Assert.DoesNotContain("s3cret", File.ReadAllText(Path.Combine(Folder, "SolteRex.bat")))
         Assert.Equal("15", task("/d"))
         Assert.Equal("4", Saved("PeriodMonthOccurence"))
         Assert.Equal("15", Saved("PeriodDayOccurence"))
