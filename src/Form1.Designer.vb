@@ -9,6 +9,7 @@ Partial Class Form1
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing AndAlso sQL_coN IsNot Nothing Then sQL_coN.Close()
         Finally
             MyBase.Dispose(disposing)
         End Try

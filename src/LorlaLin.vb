@@ -27,12 +27,14 @@ Public Class LorlaLin
         Backup = 1
     End Enum
     ''' <summary>
-    ''' Replaces the shared connection and command on every call. Connected is True only after a
-    ''' successful Open. On failure it logs the error and returns False.
+    ''' Closes the shared connection, if any, and replaces it and the command on every call.
+    ''' Connected is True only after a successful Open. On failure it logs the error and returns
+    ''' False.
     ''' </summary>
     Public Function cREATE_coN(ByVal ConString As String) As Boolean
         Try
             Connected = False
+            If sQL_coN IsNot Nothing Then sQL_coN.Close()
             sQL_coN = New SqlConnection(ConString)
             sqL_cmd = New SqlCommand
             ' A timeout of 0 waits without limit, so long backups are not cut off.
@@ -366,7 +368,7 @@ Public Class LorlaLin
 
     ''' <summary>
     ''' A new connection string goes into both the settings and the application config, then the
-    ''' database list is reloaded. Errors are swallowed.
+    ''' database list is reloaded. An error is shown in a message box.
     ''' </summary>
     Private Sub btnCreateConString_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateConString.Click
         Dim ConCreator As New frmNewConnection
@@ -381,7 +383,7 @@ Public Class LorlaLin
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
