@@ -9,7 +9,7 @@ Partial Class Form1
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
-            If disposing AndAlso sQL_coN IsNot Nothing Then sQL_coN.Close()
+            If disposing AndAlso SQL_Con IsNot Nothing Then SQL_Con.Close()
         Finally
             MyBase.Dispose(disposing)
         End Try

@@ -3,11 +3,11 @@ Imports System.IO
 Imports System.Xml
 
 Public Class Form1
-    Private sQL_coN As SqlClient.SqlConnection
-    Private sqL_cmd As SqlClient.SqlCommand
+    Private SQL_Con As SqlClient.SqlConnection
+    Private SQL_Cmd As SqlClient.SqlCommand
     Private XML_Path As String = ""
     Private CloseParentAutomatically As Boolean = False
-    Public lAST_bACKupdate As String = ""
+    Public Last_BackUpDate As String = ""
     Public SaveOnLoad As String = ""
     Private BackUpSaved As Boolean = False
     Private backUpLogFileName As String = Application.StartupPath & "\BackUpLog.txt"
@@ -39,16 +39,16 @@ Public Class Form1
     ''' Sets Connected, which decides whether Save is enabled and whether a backup can run from the
     ''' button.
     ''' </summary>
-    Public Function cREATE_coN() As Boolean
+    Public Function Create_Con() As Boolean
         Try
             Connected = False
             If Not ConString = "" Then
-                sQL_coN = New SqlConnection(get_coN_str)
-                sqL_cmd = New SqlCommand
+                SQL_Con = New SqlConnection(get_Con_Str)
+                SQL_Cmd = New SqlCommand
                 ' A timeout of 0 means no limit, so a long backup is not cut off.
-                sqL_cmd.CommandTimeout = 0
-                sQL_coN.Open()
-                sqL_cmd.Connection = sQL_coN
+                SQL_Cmd.CommandTimeout = 0
+                SQL_Con.Open()
+                SQL_Cmd.Connection = SQL_Con
                 Connected = True
                 Return True
             Else
@@ -62,7 +62,7 @@ Public Class Form1
 
     End Function
 
-    Public Function get_coN_str() As String
+    Public Function get_Con_Str() As String
         Return ConString
     End Function
 
@@ -71,9 +71,9 @@ Public Class Form1
     End Function
 
     Private Sub LoadDatabaseToLstv()
-        sqL_cmd.CommandText = "SELECT name FROM sys.databases"
+        SQL_Cmd.CommandText = "SELECT name FROM sys.databases"
 
-        Dim Sqlad As New SqlDataAdapter(sqL_cmd)
+        Dim Sqlad As New SqlDataAdapter(SQL_Cmd)
         Dim Dtbl As New DataTable
         Sqlad.Fill(Dtbl)
 
@@ -102,11 +102,11 @@ Public Class Form1
         ' failing.
         Write_Base_XML()
         Load_XM_Data()
-        If cREATE_coN() Then
+        If Create_Con() Then
             LoadDatabaseToLstv()
             If ChkSaveOnLoad.Checked Then
                 Delete_Previous_Files()
-                GEt_BackUp()
+                Get_BackUp()
                 ' When auto-close is on, this marks the startup backup as done.
                 BackUpSaved = chk_auto.Checked
             End If
@@ -184,23 +184,23 @@ Public Class Form1
     ''' Returns "" for anything outside 1 to 12.
     ''' </summary>
     Private Function getMonthString(ByVal MonthIn As Integer) As String
-        Dim MonthSTr As String = ""
+        Dim MonthStr As String = ""
         Select Case MonthIn
             Case 1
-                MonthSTr = "Jan"
-            Case 2 : MonthSTr = "Feb"
-            Case 3 : MonthSTr = "Mar"
-            Case 4 : MonthSTr = "Apr"
-            Case 5 : MonthSTr = "May"
-            Case 6 : MonthSTr = "Jun"
-            Case 7 : MonthSTr = "Jul"
-            Case 8 : MonthSTr = "Aug"
-            Case 9 : MonthSTr = "Sep"
-            Case 10 : MonthSTr = "Oct"
-            Case 11 : MonthSTr = "Nov"
-            Case 12 : MonthSTr = "Dec"
+                MonthStr = "Jan"
+            Case 2 : MonthStr = "Feb"
+            Case 3 : MonthStr = "Mar"
+            Case 4 : MonthStr = "Apr"
+            Case 5 : MonthStr = "May"
+            Case 6 : MonthStr = "Jun"
+            Case 7 : MonthStr = "Jul"
+            Case 8 : MonthStr = "Aug"
+            Case 9 : MonthStr = "Sep"
+            Case 10 : MonthStr = "Oct"
+            Case 11 : MonthStr = "Nov"
+            Case 12 : MonthStr = "Dec"
         End Select
-        Return MonthSTr
+        Return MonthStr
     End Function
 
     Public Function check_delete_Settings() As Boolean
@@ -234,11 +234,11 @@ Public Class Form1
     Private Sub Btn_Path_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Path.Click
         FBD_BackUp_PAth.ShowDialog()
         If Not FBD_BackUp_PAth.SelectedPath.ToString.Trim = "" Then
-            Save_BackUPPath(FBD_BackUp_PAth.SelectedPath.ToString.Trim)
+            Save_BackUpPath(FBD_BackUp_PAth.SelectedPath.ToString.Trim)
         End If
     End Sub
 
-    Public Function Check_BackUP_Date(ByRef Str_ As String) As Boolean
+    Public Function Check_BackUp_Date(ByRef Str_ As String) As Boolean
         ' Formatting and parsing again drops the time part, so only calendar dates are compared.
         Dim CurDt As Date = CDate(Format(dtp_Start_Dt.Value, "dd-MMM-yyyy"))
         Dim CurDate As Date = CDate(Format(Now, "dd-MMM-yyyy"))
@@ -250,12 +250,12 @@ Public Class Form1
         End If
 
         ' No previous backup means the backup is always due.
-        If lAST_bACKupdate.Trim = "" Then
+        If Last_BackUpDate.Trim = "" Then
             Return True
         End If
 
-        If IsDate(lAST_bACKupdate) Then
-            If CDate(lAST_bACKupdate) >= CurDate Then
+        If IsDate(Last_BackUpDate) Then
+            If CDate(Last_BackUpDate) >= CurDate Then
                 Str_ = "Last backup date is greater than or equal to the current date. . ."
                 Return False
             End If
@@ -282,18 +282,18 @@ Public Class Form1
         Return False
     End Function
 
-    Public Function GEt_BackUp()
+    Public Function Get_BackUp()
         If Not get_DBName.Trim = "" Then
             If Not (txt_BackUp.Text.Trim = "") Then
                 If IO.Directory.Exists(txt_BackUp.Text.Trim) Then
                     Dim Str As String = ""
-                    If Check_BackUP_Date(Str) Then
+                    If Check_BackUp_Date(Str) Then
                         Try
                             Try
-                                sqL_cmd.CommandText = txtBackUpSPUpdate.Text
+                                SQL_Cmd.CommandText = txtBackUpSPUpdate.Text
                                 ' A failure of this first command is ignored so the database
                                 ' backups still run.
-                                sqL_cmd.ExecuteNonQuery()
+                                SQL_Cmd.ExecuteNonQuery()
                             Catch ex As Exception
 
                             End Try
@@ -301,20 +301,20 @@ Public Class Form1
                             If Not DBName = "" Then
                                 For i As Integer = 0 To AryDBName.Length - 1
                                     If AryDBName(i).ToString.Trim = "" Then Continue For
-                                    sqL_cmd.CommandText = " EXEC usp_BackUp_DataBase @DBName, @BackUpPath "
+                                    SQL_Cmd.CommandText = " EXEC usp_BackUp_DataBase @DBName, @BackUpPath "
                                     ' The same command object is reused, so parameters are cleared
                                     ' before each call and again after it.
-                                    sqL_cmd.Parameters.Clear()
-                                    sqL_cmd.Parameters.AddWithValue("@DBName", AryDBName(i))
-                                    sqL_cmd.Parameters.AddWithValue("@BackUpPath", txt_BackUp.Text.Trim)
-                                    sqL_cmd.ExecuteNonQuery()
-                                    sqL_cmd.Parameters.Clear()
+                                    SQL_Cmd.Parameters.Clear()
+                                    SQL_Cmd.Parameters.AddWithValue("@DBName", AryDBName(i))
+                                    SQL_Cmd.Parameters.AddWithValue("@BackUpPath", txt_BackUp.Text.Trim)
+                                    SQL_Cmd.ExecuteNonQuery()
+                                    SQL_Cmd.Parameters.Clear()
                                 Next
                             End If
                             ' The last backup date is updated only after every selected database
                             ' has been backed up. If one fails, the exception skips this, and the
                             ' next run tries again.
-                            lAST_bACKupdate = Format(Now, "dd-MMM-yyyy")
+                            Last_BackUpDate = Format(Now, "dd-MMM-yyyy")
                             Me.Dtp_Last_backUp.Value = Format(Now, "dd-MMM-yyyy")
                             Update_XML(Heads.LastBackUpDate, Me.Dtp_Last_backUp.Text)
                             BackUpSaved = True
@@ -353,9 +353,9 @@ Public Class Form1
 
     End Function
 
-    Public Function Save_BackUPPath(ByVal PathSTr As String) As Boolean
+    Public Function Save_BackUpPath(ByVal PathStr As String) As Boolean
         Try
-            txt_BackUp.Text = PathSTr
+            txt_BackUp.Text = PathStr
             Return True
         Catch ex As Exception
             AddtoLogFile(ex.Message)
@@ -375,7 +375,7 @@ Public Class Form1
                 ' Fields are read by position, not by name. If a child is missing, the exception
                 ' skips all later fields, and they keep their current values.
                 txt_BackUp.Text = s.ChildNodes.Item(0).InnerText
-                lAST_bACKupdate = s.ChildNodes.Item(1).InnerText
+                Last_BackUpDate = s.ChildNodes.Item(1).InnerText
                 Dtp_Last_backUp.Text = s.ChildNodes.Item(1).InnerText
                 CMB_Freq.Text = s.ChildNodes.Item(2).InnerText
                 If Not s.ChildNodes.Item(3).InnerText.Trim = "" Then
@@ -413,7 +413,7 @@ Public Class Form1
                     DBName = ""
                 End If
                 ' This is split on commas, matching GetDatabaseNames. An empty DbName gives one
-                ' empty entry, which GEt_BackUp skips.
+                ' empty entry, which Get_BackUp skips.
                 AryDBName = DBName.Split(",")
             Next s
         Catch ex As Exception
@@ -490,7 +490,7 @@ Public Class Form1
         If Connected Then
             Update_Settings_File()
             Delete_Previous_Files()
-            GEt_BackUp()
+            Get_BackUp()
             BackUpSaved = chk_auto.Checked
         Else
             MsgBox("Not conncted . . .", , "Information")
@@ -507,7 +507,7 @@ Public Class Form1
         Update_XML(Heads.BackUpStartDate, dtp_Start_Dt.Text)
         Update_XML(Heads.Closeautomatically, chk_auto.Checked)
         Update_XML(Heads.SaveOnLoad, ChkSaveOnLoad.Checked)
-        ' Delete_Previous_Files and GEt_BackUp, which follow a Save, read the names from here.
+        ' Delete_Previous_Files and Get_BackUp, which follow a Save, read the names from here.
         DBName = GetDatabaseNames()
         AryDBName = DBName.Split(",")
         Update_XML(Heads.Database, DBName)

@@ -9,8 +9,8 @@ Public Class LorlaLin
     Private ObjBackUpParameterSettings As BackUpParameterSettings
     Private ObjXMLhandler As XMLhandler
     Private ObjPublicmethods As New PublicMethods
-    Private sQL_coN As SqlConnection
-    Private sqL_cmd As SqlCommand
+    Private SQL_Con As SqlConnection
+    Private SQL_Cmd As SqlCommand
     Private ConString As String = ""
     Private Connected As Boolean = False
     Private DBName As String = ""
@@ -31,16 +31,16 @@ Public Class LorlaLin
     ''' Connected is True only after a successful Open. On failure it logs the error and returns
     ''' False.
     ''' </summary>
-    Public Function cREATE_coN(ByVal ConString As String) As Boolean
+    Public Function Create_Con(ByVal ConString As String) As Boolean
         Try
             Connected = False
-            If sQL_coN IsNot Nothing Then sQL_coN.Close()
-            sQL_coN = New SqlConnection(ConString)
-            sqL_cmd = New SqlCommand
+            If SQL_Con IsNot Nothing Then SQL_Con.Close()
+            SQL_Con = New SqlConnection(ConString)
+            SQL_Cmd = New SqlCommand
             ' A timeout of 0 waits without limit, so long backups are not cut off.
-            sqL_cmd.CommandTimeout = 0
-            sQL_coN.Open()
-            sqL_cmd.Connection = sQL_coN
+            SQL_Cmd.CommandTimeout = 0
+            SQL_Con.Open()
+            SQL_Cmd.Connection = SQL_Con
             Connected = True
             Return True
         Catch ex As Exception
@@ -49,7 +49,7 @@ Public Class LorlaLin
 
         End Try
     End Function
-    Public Function get_coN_str() As String
+    Public Function get_Con_Str() As String
         Return ConString
     End Function
     Public Function get_DBName() As String
@@ -329,7 +329,7 @@ Public Class LorlaLin
         SetProcessType()
         AddtoLogFile("Setting Loaded ")
 
-        If cREATE_coN(ObjBackUpParameterSettings.ConnectionString) Then
+        If Create_Con(ObjBackUpParameterSettings.ConnectionString) Then
             AddtoLogFile("Connected to DB")
             SetValuesToControlsFromBackUpParameterObject()
             ' A backup run happens when either the saved ScheduledForBackUp flag or
@@ -378,7 +378,7 @@ Public Class LorlaLin
                 ObjBackUpParameterSettings.ConnectionString = ConCreator.Connectionstring
                 ObjPublicmethods.SetApplicationConfigDetails(ConnectionStringKey, ConCreator.Connectionstring)
 
-                If cREATE_coN(ObjBackUpParameterSettings.ConnectionString) Then
+                If Create_Con(ObjBackUpParameterSettings.ConnectionString) Then
                     LoadDatabaseToLstv()
                 End If
             End If
@@ -596,9 +596,9 @@ Public Class LorlaLin
                         ' Runs the statement held in the hidden txtBackUpSPUpdate text. Any error
                         ' is ignored so the backups still run.
                         Try
-                            sqL_cmd.Parameters.Clear()
-                            sqL_cmd.CommandText = txtBackUpSPUpdate.Text
-                            sqL_cmd.ExecuteNonQuery()
+                            SQL_Cmd.Parameters.Clear()
+                            SQL_Cmd.CommandText = txtBackUpSPUpdate.Text
+                            SQL_Cmd.ExecuteNonQuery()
                         Catch ex As Exception
                         End Try
                         AddtoLogFile("Back up Process Strated")
@@ -610,11 +610,11 @@ Public Class LorlaLin
                             ' check marks when "Test a Backup now!" refreshed it.
                             For i As Integer = 0 To AryDBName.Length - 1
                                 If AryDBName(i).ToString.Trim = "" Then Continue For
-                                sqL_cmd.CommandText = "EXEC usp_BackUp_DataBase @DbName, @BackUpPath"
-                                sqL_cmd.Parameters.Clear()
-                                sqL_cmd.Parameters.AddWithValue("@DbName", AryDBName(i))
-                                sqL_cmd.Parameters.AddWithValue("@BackUpPath", ObjBackUpParameterSettings.PathBackUpPath.Trim)
-                                sqL_cmd.ExecuteNonQuery()
+                                SQL_Cmd.CommandText = "EXEC usp_BackUp_DataBase @DbName, @BackUpPath"
+                                SQL_Cmd.Parameters.Clear()
+                                SQL_Cmd.Parameters.AddWithValue("@DbName", AryDBName(i))
+                                SQL_Cmd.Parameters.AddWithValue("@BackUpPath", ObjBackUpParameterSettings.PathBackUpPath.Trim)
+                                SQL_Cmd.ExecuteNonQuery()
                             Next
                         Else
                             For Each lstTem As ListViewItem In lstvDatabase.Items
@@ -625,11 +625,11 @@ Public Class LorlaLin
                                 ' msdb.
                                 If optUserDatabases.Checked Then If ObjPublicmethods.GetInteger(lstTem.Tag) <= 4 Then Continue For
 
-                                sqL_cmd.CommandText = "EXEC usp_BackUp_DataBase @DbName, @BackUpPath"
-                                sqL_cmd.Parameters.Clear()
-                                sqL_cmd.Parameters.AddWithValue("@DbName", lstTem.Text.ToString.Trim)
-                                sqL_cmd.Parameters.AddWithValue("@BackUpPath", ObjBackUpParameterSettings.PathBackUpPath.Trim)
-                                sqL_cmd.ExecuteNonQuery()
+                                SQL_Cmd.CommandText = "EXEC usp_BackUp_DataBase @DbName, @BackUpPath"
+                                SQL_Cmd.Parameters.Clear()
+                                SQL_Cmd.Parameters.AddWithValue("@DbName", lstTem.Text.ToString.Trim)
+                                SQL_Cmd.Parameters.AddWithValue("@BackUpPath", ObjBackUpParameterSettings.PathBackUpPath.Trim)
+                                SQL_Cmd.ExecuteNonQuery()
                             Next
                         End If
                         AddtoLogFile("Back up Process Completed")
@@ -778,13 +778,13 @@ Public Class LorlaLin
     ''' Load the currently available databases in the server to the lstvDatabase
     ''' </summary>
     Private Sub LoadDatabaseToLstv()
-        ' Needs the open command from cREATE_coN. Clearing the list also removes the designer's
+        ' Needs the open command from Create_Con. Clearing the list also removes the designer's
         ' placeholder item. A row is checked only when its name exactly matches an entry in
         ' AryDBName.
         Dim lst As ListViewItem
         lstvDatabase.Items.Clear()
-        sqL_cmd.CommandText = "SELECT name,database_id FROM sys.databases"
-        Dim da As New SqlDataAdapter(sqL_cmd)
+        SQL_Cmd.CommandText = "SELECT name,database_id FROM sys.databases"
+        Dim da As New SqlDataAdapter(SQL_Cmd)
         Dim dt As New DataTable
         da.Fill(dt)
 

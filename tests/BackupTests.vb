@@ -92,7 +92,7 @@ Public Class BackupTests
         Dim backups As String = ResetFiles()
         Dim today As String = Now.ToString("yyyyMMdd")
         Using form As Form1 = StartForm1()
-            form.Save_BackUPPath(backups)
+            form.Save_BackUpPath(backups)
             For Each item As ListViewItem In form.lstvDatabase.Items
                 item.Checked = item.Text = "Sales" Or item.Text = "Stock"
             Next

@@ -9,7 +9,7 @@ Public Class DeleteTests
         Dim backups As String = ResetFiles()
         Dim today As Date = Now.Date
         Using form As Form1 = StartForm1()
-            form.Save_BackUPPath(backups)
+            form.Save_BackUpPath(backups)
             For Each item As ListViewItem In form.lstvDatabase.Items
                 item.Checked = item.Text = "Sales"
             Next
