@@ -142,7 +142,7 @@ Public Class Form1
     Public Function Delete_Previous_Files() As Boolean
         If Not check_delete_Settings() Then Return False
         If Not chk_del_Status.Checked Then Return False
-        Dim StrCmp As String = ""
+        Dim FileDateDigits As String = ""
         Dim Dt As Date
 
         If Not IO.Directory.Exists(txt_BackUp.Text.Trim) Then
@@ -150,15 +150,15 @@ Public Class Form1
         End If
 
         For Each DirString As String In IO.Directory.GetFiles(txt_BackUp.Text.Trim, "*.bak")
-            StrCmp = ""
+            FileDateDigits = ""
             If DirString.Length > 8 Then
                 Try
                     ' For ".../20XXMMDDSales.bak" this takes the 8 date digits, and the next line
                     ' takes "Sales" by dropping the date prefix and the 4-character ".bak".
-                    StrCmp = DirString.Substring(DirString.LastIndexOf(Path.DirectorySeparatorChar) + 1, 8)
-                    Dim CmpStr As String = DirString.Substring(DirString.LastIndexOf(Path.DirectorySeparatorChar) + 9, DirString.Length - 4 - (DirString.LastIndexOf(Path.DirectorySeparatorChar) + 9))
+                    FileDateDigits = DirString.Substring(DirString.LastIndexOf(Path.DirectorySeparatorChar) + 1, 8)
+                    Dim FileDbName As String = DirString.Substring(DirString.LastIndexOf(Path.DirectorySeparatorChar) + 9, DirString.Length - 4 - (DirString.LastIndexOf(Path.DirectorySeparatorChar) + 9))
 
-                    If Array.IndexOf(AryDBName, CmpStr) < 0 Then
+                    If Array.IndexOf(AryDBName, FileDbName) < 0 Then
                         Continue For
                     End If
                 Catch ex As Exception
@@ -167,8 +167,8 @@ Public Class Form1
 
                 ' The date is rebuilt as "dd-MMM-yyyy" with a month name. An unknown month gives
                 ' "" and IsDate fails, so the file is skipped.
-                If IsDate(StrCmp.Substring(6, 2) & "-" & getMonthString(StrCmp.Substring(4, 2)) & "-" & StrCmp.Substring(0, 4)) Then
-                    Dim Str_ As String = StrCmp.Substring(6, 2) & "-" & getMonthString(StrCmp.Substring(4, 2)) & "-" & StrCmp.Substring(0, 4)
+                If IsDate(FileDateDigits.Substring(6, 2) & "-" & getMonthString(FileDateDigits.Substring(4, 2)) & "-" & FileDateDigits.Substring(0, 4)) Then
+                    Dim Str_ As String = FileDateDigits.Substring(6, 2) & "-" & getMonthString(FileDateDigits.Substring(4, 2)) & "-" & FileDateDigits.Substring(0, 4)
                     Dt = CDate(Str_)
 
                     If Check_Delete_Date(Dt) Then
@@ -240,11 +240,11 @@ Public Class Form1
 
     Public Function Check_BackUp_Date(ByRef Str_ As String) As Boolean
         ' Formatting and parsing again drops the time part, so only calendar dates are compared.
-        Dim CurDt As Date = CDate(Format(dtp_Start_Dt.Value, "dd-MMM-yyyy"))
+        Dim StartDt As Date = CDate(Format(dtp_Start_Dt.Value, "dd-MMM-yyyy"))
         Dim CurDate As Date = CDate(Format(Now, "dd-MMM-yyyy"))
         Dim LstDt As Date = CDate(Format(Dtp_Last_backUp.Value, "dd-MMM-yyyy"))
 
-        If CurDt > CurDate Then
+        If StartDt > CurDate Then
             Str_ = "Starting date is greater than the current date. . ."
             Return False
         End If

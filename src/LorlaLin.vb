@@ -666,10 +666,10 @@ Public Class LorlaLin
         For filecount As Integer = 0 To BackupFiles.Length - 1
             Dim fileName As String = BackupFiles(filecount)
             If fileName.Length > 8 Then
-                Dim FileDateStartPossition As Integer
+                Dim DbNameStartPosition As Integer
                 Try
-                    FileDateStartPossition = fileName.LastIndexOf(Path.DirectorySeparatorChar) + 15
-                    If Array.IndexOf(AryDBName, fileName.Substring(FileDateStartPossition, fileName.Length - 4 - FileDateStartPossition)) < 0 Then Continue For
+                    DbNameStartPosition = fileName.LastIndexOf(Path.DirectorySeparatorChar) + 15
+                    If Array.IndexOf(AryDBName, fileName.Substring(DbNameStartPosition, fileName.Length - 4 - DbNameStartPosition)) < 0 Then Continue For
                 Catch ex As Exception
                     Continue For
                 End Try
