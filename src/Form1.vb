@@ -233,8 +233,8 @@ Public Class Form1
 
     Private Sub Btn_Path_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Path.Click
         FBD_BackUp_PAth.ShowDialog()
-        If Not FBD_BackUp_PAth.SelectedPath.ToString.Trim = "" Then
-            Save_BackUpPath(FBD_BackUp_PAth.SelectedPath.ToString.Trim)
+        If Not FBD_BackUp_PAth.SelectedPath.Trim = "" Then
+            Save_BackUpPath(FBD_BackUp_PAth.SelectedPath.Trim)
         End If
     End Sub
 
@@ -242,7 +242,6 @@ Public Class Form1
         ' Formatting and parsing again drops the time part, so only calendar dates are compared.
         Dim StartDt As Date = CDate(Format(dtp_Start_Dt.Value, "dd-MMM-yyyy"))
         Dim CurDate As Date = CDate(Format(Now, "dd-MMM-yyyy"))
-        Dim LstDt As Date = CDate(Format(Dtp_Last_backUp.Value, "dd-MMM-yyyy"))
 
         If StartDt > CurDate Then
             Str_ = "Starting date is greater than the current date. . ."
@@ -300,7 +299,7 @@ Public Class Form1
 
                             If Not DBName = "" Then
                                 For i As Integer = 0 To AryDBName.Length - 1
-                                    If AryDBName(i).ToString.Trim = "" Then Continue For
+                                    If AryDBName(i).Trim = "" Then Continue For
                                     SQL_Cmd.CommandText = " EXEC usp_BackUp_DataBase @DBName, @BackUpPath "
                                     ' The same command object is reused, so parameters are cleared
                                     ' before each call and again after it.

@@ -217,7 +217,6 @@ Public Class LorlaLin
     Private Sub CreateEntryInTheTaskSchedular()
 
         Dim fileLocation As String = ""
-        Dim retVal As String
 
         Dim b As New StringBuilder
         b.AppendLine("schtasks /delete /tn 'SQLbackUp'  /f")
@@ -443,8 +442,8 @@ Public Class LorlaLin
 
     Private Sub btnBrowseBackUpPAth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseBackUpPAth.Click
         FBD_BackUp_PAth.ShowDialog()
-        If FBD_BackUp_PAth.SelectedPath.ToString.Trim <> "" Then
-            txtBackUpPath.Text = FBD_BackUp_PAth.SelectedPath.ToString.Trim
+        If FBD_BackUp_PAth.SelectedPath.Trim <> "" Then
+            txtBackUpPath.Text = FBD_BackUp_PAth.SelectedPath.Trim
         End If
     End Sub
 
@@ -466,7 +465,7 @@ Public Class LorlaLin
         dtEndDate.MinDate = dtStartDate.Value
     End Sub
     Private Sub SetProcessType()
-        Dim ProcessInBackUpMode As Boolean = ObjPublicmethods.GetBool(ObjBackUpParameterSettings.ScheduledForBackUp)
+        Dim ProcessInBackUpMode As Boolean = ObjBackUpParameterSettings.ScheduledForBackUp
         CurrentProcessType = IIf(ProcessInBackUpMode, ProcessType.Backup, ProcessType.Installation)
     End Sub
     Private Sub InitializeSettings()
@@ -521,15 +520,15 @@ Public Class LorlaLin
 
 
         ObjPublicmethods.SetRadioButtonValue(pnlDailyProperties, ObjBackUpParameterSettings.OccurenceType)
-        dtOccursAt.Value = Convert.ToDateTime(ObjBackUpParameterSettings.OccurenceTime)
-        txtOccursHrCount.Value = ObjPublicmethods.GetInteger(ObjBackUpParameterSettings.OccurencePeriod)
+        dtOccursAt.Value = ObjBackUpParameterSettings.OccurenceTime
+        txtOccursHrCount.Value = ObjBackUpParameterSettings.OccurencePeriod
         cmbOccursInterval.Text = ObjBackUpParameterSettings.OccurencePeriodType
-        dtOccurecneDailyStartTime.Value = Convert.ToDateTime(ObjBackUpParameterSettings.OccurenceStartTime)
-        dtOccurecneDailyEndTime.Value = Convert.ToDateTime(ObjBackUpParameterSettings.OccurenceEndTime)
+        dtOccurecneDailyStartTime.Value = ObjBackUpParameterSettings.OccurenceStartTime
+        dtOccurecneDailyEndTime.Value = ObjBackUpParameterSettings.OccurenceEndTime
 
         optEndDate.Checked = ObjBackUpParameterSettings.PeriodHasEndDate
-        dtStartDate.Value = Convert.ToDateTime(ObjBackUpParameterSettings.PeriodStartDate)
-        dtEndDate.Value = Convert.ToDateTime(ObjBackUpParameterSettings.PeriodEndDate)
+        dtStartDate.Value = ObjBackUpParameterSettings.PeriodStartDate
+        dtEndDate.Value = ObjBackUpParameterSettings.PeriodEndDate
 
         ObjPublicmethods.SetRadioButtonValue(pnlBackUpPath, ObjBackUpParameterSettings.PathSelectionType)
         txtBackUpPath.Text = ObjBackUpParameterSettings.PathBackUpPath
@@ -591,7 +590,6 @@ Public Class LorlaLin
 
             If ObjBackUpParameterSettings.PathBackUpPath.Trim <> "" Then
                 If Directory.Exists(ObjBackUpParameterSettings.PathBackUpPath.Trim) Then
-                    Dim backUpDbName As String = ""
                     Try
                         ' Runs the statement held in the hidden txtBackUpSPUpdate text. Any error
                         ' is ignored so the backups still run.
@@ -609,7 +607,7 @@ Public Class LorlaLin
                             ' "These Databases" mode uses AryDBName: the saved names, or the
                             ' check marks when "Test a Backup now!" refreshed it.
                             For i As Integer = 0 To AryDBName.Length - 1
-                                If AryDBName(i).ToString.Trim = "" Then Continue For
+                                If AryDBName(i).Trim = "" Then Continue For
                                 SQL_Cmd.CommandText = "EXEC usp_BackUp_DataBase @DbName, @BackUpPath"
                                 SQL_Cmd.Parameters.Clear()
                                 SQL_Cmd.Parameters.AddWithValue("@DbName", AryDBName(i))
@@ -618,7 +616,7 @@ Public Class LorlaLin
                             Next
                         Else
                             For Each lstTem As ListViewItem In lstvDatabase.Items
-                                If lstTem.Text.ToString.Trim = "" Then Continue For
+                                If lstTem.Text.Trim = "" Then Continue For
                                 ' In "All User Databases" mode, rows whose Tag, the database_id
                                 ' from sys.databases, is 4 or lower are skipped. In SQL Server
                                 ' those ids are the system databases master, tempdb, model and
@@ -627,7 +625,7 @@ Public Class LorlaLin
 
                                 SQL_Cmd.CommandText = "EXEC usp_BackUp_DataBase @DbName, @BackUpPath"
                                 SQL_Cmd.Parameters.Clear()
-                                SQL_Cmd.Parameters.AddWithValue("@DbName", lstTem.Text.ToString.Trim)
+                                SQL_Cmd.Parameters.AddWithValue("@DbName", lstTem.Text.Trim)
                                 SQL_Cmd.Parameters.AddWithValue("@BackUpPath", ObjBackUpParameterSettings.PathBackUpPath.Trim)
                                 SQL_Cmd.ExecuteNonQuery()
                             Next
@@ -804,7 +802,6 @@ Public Class LorlaLin
 
     End Sub
     Private Function CalculateLastBackupTime() As Date
-        Dim LastBackupDate As DateTime
         Dim ObjectOccurDuration As Long = 0
         Select Case ObjBackUpParameterSettings.OccurenceType
             Case "DAY"

@@ -7,9 +7,7 @@ Public Class PublicMethods
     ''' Key must exist in appSettings; a missing key gives Nothing and the ToString call throws.
     ''' </summary>
     Public Function GetApplicationConfigDetails(ByVal Key As String)
-        Dim Value As String = ""
-        Value = System.Configuration.ConfigurationSettings.AppSettings(Key).ToString
-        Return Value
+        Return System.Configuration.ConfigurationSettings.AppSettings(Key).ToString
     End Function
 
     ''' <summary>
@@ -78,9 +76,9 @@ Public Class PublicMethods
     ''' no Tag matches, nothing changes.
     ''' </summary>
     Public Sub SetRadioButtonValue(ByVal ParentControl As Control, ByVal value As Object)
-        Dim rbIt As New RadioButton
+        Dim rbIt As RadioButton
         For Each ctrl As Control In ParentControl.Controls
-            If ctrl.GetType.ToString = rbIt.GetType.ToString Then
+            If ctrl.GetType.ToString = GetType(RadioButton).ToString Then
                 rbIt = ctrl
                 If rbIt.Tag Is Nothing = False Then
                     If rbIt.Tag.ToString = value.ToString Then
@@ -95,9 +93,8 @@ Public Class PublicMethods
     ''' </summary>
     Public Function GetRadioButtonValue(ByVal ParentControl As Control)
         Dim Value As Object
-        Dim rbIt As New RadioButton
         For Each ctrl As Control In ParentControl.Controls
-            If ctrl.GetType.ToString = rbIt.GetType.ToString Then
+            If ctrl.GetType.ToString = GetType(RadioButton).ToString Then
                 If CType(ctrl, RadioButton).Checked Then Value = CType(ctrl, RadioButton).Tag
             End If
         Next

@@ -194,7 +194,6 @@ Public Class XMLhandler
         ' name leaves the fresh default object.
         Dim detailsNodeList As System.Xml.XmlNodeList = xmlDoc.SelectNodes("/BackUpDetails")
         _ObjBackUpParameterSettings = New BackUpParameterSettings
-        Dim Ctr As Integer = 0
         For Each detailsNode In detailsNodeList
             With _ObjBackUpParameterSettings
                 ' A missing child makes Item return Nothing, and the InnerText access throws.
@@ -274,7 +273,7 @@ Public Class XMLhandler
                 Dim xmlDoc As New XmlDocument
                 xmlDoc.XmlResolver = Nothing
                 xmlDoc.Load(_fileName)
-                Dim xmlHeadNode As XmlNode = xmlDoc.SelectSingleNode("/BackUpDetails[@ID='" + "1" + "']")
+                Dim xmlHeadNode As XmlNode = xmlDoc.SelectSingleNode("/BackUpDetails[@ID='1']")
 
                 If xmlHeadNode Is Nothing = False Then
                     If Value Is Nothing Then
