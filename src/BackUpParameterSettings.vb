@@ -1,8 +1,7 @@
 ''' <summary>
 ''' The number of each member, from DbSelectionType = 0 to ScheduledForBackUp = 34, is used by
-''' XMLhandler.Update_XML as a child element position. This order must therefore match the element
-''' order in CreateBaseXML and the indices in LoadXMLData. Add or reorder members only in all three
-''' places together.
+''' XMLhandler.Update_XML and LoadXMLData as a child element position. This order must therefore
+''' match the element order in CreateBaseXML. Add or reorder members only in both places together.
 ''' </summary>
 Public Enum BackUpParameter
 

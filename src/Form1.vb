@@ -17,10 +17,9 @@ Public Class Form1
     Private Connected As Boolean = False
 
     ''' <summary>
-    ''' Each value is the position of a child element under BackUpDetails; Update_XML indexes
-    ''' ChildNodes by it, so the element order in Write_Base_XML and the indices read in
-    ''' Load_XM_Data must stay in step. Index 9 is ConString, which has no entry here, so DbName is
-    ''' 10.
+    ''' Each value is the position of a child element under BackUpDetails; Update_XML and
+    ''' Load_XM_Data index ChildNodes by it, so the element order in Write_Base_XML must stay in
+    ''' step. Index 9 is ConString, which has no entry here, so DbName is 10.
     ''' </summary>
     Public Enum Heads As Integer
         BackUpPath = 0
@@ -373,30 +372,30 @@ Public Class Form1
             For Each s As XmlNode In xmlnode
                 ' Fields are read by position, not by name. If a child is missing, the exception
                 ' skips all later fields, and they keep their current values.
-                txt_BackUp.Text = s.ChildNodes.Item(0).InnerText
-                Last_BackUpDate = s.ChildNodes.Item(1).InnerText
-                Dtp_Last_backUp.Text = s.ChildNodes.Item(1).InnerText
-                CMB_Freq.Text = s.ChildNodes.Item(2).InnerText
-                If Not s.ChildNodes.Item(3).InnerText.Trim = "" Then
-                    chk_del_Status.Checked = CBool(s.ChildNodes.Item(3).InnerText)
+                txt_BackUp.Text = s.ChildNodes.Item(Heads.BackUpPath).InnerText
+                Last_BackUpDate = s.ChildNodes.Item(Heads.LastBackUpDate).InnerText
+                Dtp_Last_backUp.Text = s.ChildNodes.Item(Heads.LastBackUpDate).InnerText
+                CMB_Freq.Text = s.ChildNodes.Item(Heads.BackUpFreq).InnerText
+                If Not s.ChildNodes.Item(Heads.DelPrevStatus).InnerText.Trim = "" Then
+                    chk_del_Status.Checked = CBool(s.ChildNodes.Item(Heads.DelPrevStatus).InnerText)
                 Else
                     chk_del_Status.Checked = False
                 End If
-                If Not s.ChildNodes.Item(4).InnerText.Trim = "" Then
-                    NUD_BackUp_Days.Value = CDec(s.ChildNodes.Item(4).InnerText)
+                If Not s.ChildNodes.Item(Heads.DelDays).InnerText.Trim = "" Then
+                    NUD_BackUp_Days.Value = CDec(s.ChildNodes.Item(Heads.DelDays).InnerText)
                 End If
-                cmb_del_Freq.Text = s.ChildNodes.Item(5).InnerText
-                dtp_Start_Dt.Text = s.ChildNodes.Item(6).InnerText
-                If Not s.ChildNodes.Item(7).InnerText.Trim = "" Then
-                    CloseParentAutomatically = CBool(s.ChildNodes.Item(7).InnerText)
+                cmb_del_Freq.Text = s.ChildNodes.Item(Heads.DelFreq).InnerText
+                dtp_Start_Dt.Text = s.ChildNodes.Item(Heads.BackUpStartDate).InnerText
+                If Not s.ChildNodes.Item(Heads.Closeautomatically).InnerText.Trim = "" Then
+                    CloseParentAutomatically = CBool(s.ChildNodes.Item(Heads.Closeautomatically).InnerText)
                 Else
                     CloseParentAutomatically = False
                 End If
                 chk_auto.Checked = CloseParentAutomatically
-                If Not s.ChildNodes.Item(8).InnerText.Trim = "" Then
+                If Not s.ChildNodes.Item(Heads.SaveOnLoad).InnerText.Trim = "" Then
                     ' SaveOnLoad is a String, so it holds "True" or "False" and is converted back
                     ' when it sets the checkbox.
-                    SaveOnLoad = CBool(s.ChildNodes.Item(8).InnerText)
+                    SaveOnLoad = CBool(s.ChildNodes.Item(Heads.SaveOnLoad).InnerText)
                 Else
                     SaveOnLoad = False
                 End If
@@ -406,8 +405,8 @@ Public Class Form1
                 Else
                     ConString = ""
                 End If
-                If Not s.ChildNodes.Item(10).InnerText.Trim = "" Then
-                    DBName = s.ChildNodes.Item(10).InnerText
+                If Not s.ChildNodes.Item(Heads.Database).InnerText.Trim = "" Then
+                    DBName = s.ChildNodes.Item(Heads.Database).InnerText
                 Else
                     DBName = ""
                 End If

@@ -197,46 +197,46 @@ Public Class XMLhandler
         For Each detailsNode In detailsNodeList
             With _ObjBackUpParameterSettings
                 ' A missing child makes Item return Nothing, and the InnerText access throws.
-                .DbSelectionType = detailsNode.ChildNodes.Item(0).InnerText
-                .DbNames = detailsNode.ChildNodes.Item(1).InnerText
-                .PeriodBackUp = detailsNode.ChildNodes.Item(2).InnerText
+                .DbSelectionType = detailsNode.ChildNodes.Item(BackUpParameter.DbSelectionType).InnerText
+                .DbNames = detailsNode.ChildNodes.Item(BackUpParameter.DbNames).InnerText
+                .PeriodBackUp = detailsNode.ChildNodes.Item(BackUpParameter.PeriodBackUp).InnerText
                 ' Convert.ToInt16 limits these values to -32768..32767 even though the fields are
                 ' Integer. Larger numbers throw OverflowException, and empty text throws
                 ' FormatException.
-                .PeriodDayOccurence = Convert.ToInt16(detailsNode.ChildNodes.Item(3).InnerText)
-                .PeriodWeekOccurence = Convert.ToInt16(detailsNode.ChildNodes.Item(4).InnerText)
-                .PeriodMonthOccurence = Convert.ToInt16(detailsNode.ChildNodes.Item(5).InnerText)
-                .PeriodWeekDays = Convert.ToInt16(detailsNode.ChildNodes.Item(6).InnerText)
-                .OccurenceType = detailsNode.ChildNodes.Item(7).InnerText
-                .OccurenceTime = Convert.ToDateTime(detailsNode.ChildNodes.Item(8).InnerText)
-                .OccurencePeriod = Convert.ToInt16(detailsNode.ChildNodes.Item(9).InnerText)
-                .OccurencePeriodType = detailsNode.ChildNodes.Item(10).InnerText
-                .OccurenceStartTime = Convert.ToDateTime(detailsNode.ChildNodes.Item(11).InnerText)
-                .OccurenceEndTime = Convert.ToDateTime(detailsNode.ChildNodes.Item(12).InnerText)
-                .PeriodStartDate = Convert.ToDateTime(detailsNode.ChildNodes.Item(13).InnerText)
+                .PeriodDayOccurence = Convert.ToInt16(detailsNode.ChildNodes.Item(BackUpParameter.PeriodDayOccurence).InnerText)
+                .PeriodWeekOccurence = Convert.ToInt16(detailsNode.ChildNodes.Item(BackUpParameter.PeriodWeekOccurence).InnerText)
+                .PeriodMonthOccurence = Convert.ToInt16(detailsNode.ChildNodes.Item(BackUpParameter.PeriodMonthOccurence).InnerText)
+                .PeriodWeekDays = Convert.ToInt16(detailsNode.ChildNodes.Item(BackUpParameter.PeriodWeekDays).InnerText)
+                .OccurenceType = detailsNode.ChildNodes.Item(BackUpParameter.OccurenceType).InnerText
+                .OccurenceTime = Convert.ToDateTime(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceTime).InnerText)
+                .OccurencePeriod = Convert.ToInt16(detailsNode.ChildNodes.Item(BackUpParameter.OccurencePeriod).InnerText)
+                .OccurencePeriodType = detailsNode.ChildNodes.Item(BackUpParameter.OccurencePeriodType).InnerText
+                .OccurenceStartTime = Convert.ToDateTime(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceStartTime).InnerText)
+                .OccurenceEndTime = Convert.ToDateTime(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceEndTime).InnerText)
+                .PeriodStartDate = Convert.ToDateTime(detailsNode.ChildNodes.Item(BackUpParameter.PeriodStartDate).InnerText)
                 ' CBool accepts True or False in any letter case, so both the base file's FALSE
                 ' and Boolean.ToString's False load.
-                .PeriodHasEndDate = CBool(detailsNode.ChildNodes.Item(14).InnerText)
-                .PeriodEndDate = Convert.ToDateTime(detailsNode.ChildNodes.Item(15).InnerText)
-                .PathSelectionType = detailsNode.ChildNodes.Item(16).InnerText
-                .PathDeafultPath = detailsNode.ChildNodes.Item(17).InnerText
-                .PathBackUpPath = detailsNode.ChildNodes.Item(18).InnerText
-                .CreateSubDirectory = CBool(detailsNode.ChildNodes.Item(19).InnerText)
-                .RemovePreviousFiles = CBool(detailsNode.ChildNodes.Item(20).InnerText)
-                .RemovePreviousFilesPeriod = Convert.ToInt16(detailsNode.ChildNodes.Item(21).InnerText)
-                .RemovePreviousFilesPeriodType = detailsNode.ChildNodes.Item(22).InnerText
-                .BackUpFileExtension = detailsNode.ChildNodes.Item(23).InnerText
-                .OccurenceWeekSun = CBool(detailsNode.ChildNodes.Item(24).InnerText)
-                .OccurenceWeekMon = CBool(detailsNode.ChildNodes.Item(25).InnerText)
-                .OccurenceWeekTue = CBool(detailsNode.ChildNodes.Item(26).InnerText)
-                .OccurenceWeekWen = CBool(detailsNode.ChildNodes.Item(27).InnerText)
-                .OccurenceWeekThu = CBool(detailsNode.ChildNodes.Item(28).InnerText)
-                .OccurenceWeekFri = CBool(detailsNode.ChildNodes.Item(29).InnerText)
-                .OccurenceWeekSat = CBool(detailsNode.ChildNodes.Item(30).InnerText)
-                .ConnectionString = detailsNode.ChildNodes.Item(31).InnerText
-                .UserName = detailsNode.ChildNodes.Item(32).InnerText
-                .UserPassword = detailsNode.ChildNodes.Item(33).InnerText
-                .ScheduledForBackUp = CBool(detailsNode.ChildNodes.Item(34).InnerText)
+                .PeriodHasEndDate = CBool(detailsNode.ChildNodes.Item(BackUpParameter.PeriodHasEndDate).InnerText)
+                .PeriodEndDate = Convert.ToDateTime(detailsNode.ChildNodes.Item(BackUpParameter.PeriodEndDate).InnerText)
+                .PathSelectionType = detailsNode.ChildNodes.Item(BackUpParameter.PathSelectionType).InnerText
+                .PathDeafultPath = detailsNode.ChildNodes.Item(BackUpParameter.PathDeafultPath).InnerText
+                .PathBackUpPath = detailsNode.ChildNodes.Item(BackUpParameter.PathBackUpPath).InnerText
+                .CreateSubDirectory = CBool(detailsNode.ChildNodes.Item(BackUpParameter.CreateSubDirectory).InnerText)
+                .RemovePreviousFiles = CBool(detailsNode.ChildNodes.Item(BackUpParameter.RemovePreviousFiles).InnerText)
+                .RemovePreviousFilesPeriod = Convert.ToInt16(detailsNode.ChildNodes.Item(BackUpParameter.RemovePreviousFilesPeriod).InnerText)
+                .RemovePreviousFilesPeriodType = detailsNode.ChildNodes.Item(BackUpParameter.RemovePreviousFilesPeriodType).InnerText
+                .BackUpFileExtension = detailsNode.ChildNodes.Item(BackUpParameter.BackUpFileExtension).InnerText
+                .OccurenceWeekSun = CBool(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceWeekSun).InnerText)
+                .OccurenceWeekMon = CBool(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceWeekMon).InnerText)
+                .OccurenceWeekTue = CBool(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceWeekTue).InnerText)
+                .OccurenceWeekWen = CBool(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceWeekWen).InnerText)
+                .OccurenceWeekThu = CBool(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceWeekThu).InnerText)
+                .OccurenceWeekFri = CBool(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceWeekFri).InnerText)
+                .OccurenceWeekSat = CBool(detailsNode.ChildNodes.Item(BackUpParameter.OccurenceWeekSat).InnerText)
+                .ConnectionString = detailsNode.ChildNodes.Item(BackUpParameter.ConnectionString).InnerText
+                .UserName = detailsNode.ChildNodes.Item(BackUpParameter.UserName).InnerText
+                .UserPassword = detailsNode.ChildNodes.Item(BackUpParameter.UserPassword).InnerText
+                .ScheduledForBackUp = CBool(detailsNode.ChildNodes.Item(BackUpParameter.ScheduledForBackUp).InnerText)
             End With
         Next
     End Sub
